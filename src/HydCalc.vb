@@ -145,6 +145,7 @@ Public Class HydCalc
             Try 'To make sure there are no calculation problems
                 Label5.Visible = True
                 TextBox2.Visible = True
+                LinkLabel1.Visible = True
                 Button1.Visible = True
                 TextBox3.Visible = True
                 Label7.Visible = True
