@@ -260,6 +260,7 @@ Public Class HydCalc
                     End If
                     price = CDbl(dt.Rows(0).Item("H_Price").ToString) * amount1
                     CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
+                    CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
 
                     TextBox2.Text = "$ " & Convert.ToString(FormatNumber(price, 1))
                     TextBox5.Text = Convert.ToString(FormatNumber(CO2_Prod * amount1, 1)) & " kg"
