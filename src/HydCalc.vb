@@ -137,6 +137,10 @@ Public Class HydCalc
 
 
         Try 'To catch a wrong calculation value
+            ' A failed calculation leaves the outputs empty.
+            TextBox2.Clear()
+            TextBox5.Clear()
+            TextBox4.Clear()
             ' This first conversion only checks that the amount is numeric, so bad input reaches
             ' the outer catch and its "Please enter a number" message. It uses the previous unit;
             ' amount1 is recomputed after the unit is set.
@@ -192,8 +196,8 @@ Public Class HydCalc
 
                     ' This recomputes amount1 with the unit chosen above, in kg.
                     amount1 = CDbl(TextBox1.Text) * unit
-                    ' This throws when no row matches. The catch below is empty, so the outputs
-                    ' keep their old values and no message appears.
+                    ' This throws when no row matches. The catch below shows the error, and the
+                    ' outputs stay empty.
                     Technology = Convert.ToString(dt.Rows(0).Item("Production_Technology"))
                     ' These names must match the database text exactly. Only these three
                     ' technologies accept an adjusted feedstock price.
@@ -267,6 +271,7 @@ Public Class HydCalc
                     URL = dt.Rows(0).Item("URL").ToString
                     LinkLabel1.Text = "Click here to get more info."
                 Catch ex As Exception
+                    MsgBox("Error:" & ex.Message)
                 Finally
                     cn.Close()
                 End Try
@@ -287,8 +292,9 @@ Public Class HydCalc
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Calculate runs first so price, amount1 and CO2_Prod match the current inputs. It also
-        ' clears TextBox4, so the total must be written after it.
+        ' clears TextBox4, so the total must be written after it. An empty TextBox2 means it failed.
         Calculate_Click(sender, New System.EventArgs)
+        If TextBox2.Text = "" Then Return
 
         Try
 

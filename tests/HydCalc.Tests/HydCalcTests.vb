@@ -109,6 +109,9 @@ Public Class HydCalcTests
                 Assert.Equal(c.Item4, form.TextBox2.Text)
                 Assert.Equal(Color.Tomato, form.ComboBox6.BackColor)
             Next
+            form.TextBox6.Text = "abc"
+            Assert.StartsWith("Error:", Messages(AddressOf form.Calculate.PerformClick).Single())
+            Assert.Equal("", form.TextBox2.Text)
             Choose(form, "Biomass Gasification", "Biomass 40 $/dry tonne", "10")
             form.TextBox6.Text = "5"
             Assert.Empty(Messages(AddressOf form.Calculate.PerformClick))
@@ -129,6 +132,10 @@ Public Class HydCalcTests
                 form.Button1.PerformClick()
                 Assert.Equal("$ " & FormatNumber(233.7 + (90 + 50) * 10 * 100 * 0.001, 1), form.TextBox4.Text)
             Next
+            form.TextBox6.Text = "abc"
+            Assert.StartsWith("Error:", Messages(AddressOf form.Button1.PerformClick).Single())
+            Assert.Equal("", form.TextBox4.Text)
+            form.TextBox6.Clear()
             form.TextBox3.Text = "fifty"
             Assert.Equal({"Please enter a number if you want to calculate the production cost including a CO2 tax"}, Messages(AddressOf form.Button1.PerformClick))
             Assert.Equal("", form.TextBox4.Text)
