@@ -84,6 +84,7 @@ Public Class HydCalc
         TextBox4.Clear()
         Label9.Visible = False
         TextBox6.Visible = False
+        TextBox6.Clear()
         ComboBox6.BackColor = Color.White
 
         If ComboBox4.SelectedIndex >= 0 Then

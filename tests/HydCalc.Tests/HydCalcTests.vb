@@ -101,8 +101,7 @@ Public Class HydCalcTests
                            ("Conventional Electrolysis using nuclear electricity", "Electricity 0.03 $/kWh", "1", "$ 654.5"),
                            ("Coal Gasification", "Coal 40 $/tonne", "100", "$ 23.7")}
                 Choose(form, c.Item1, c.Item2, "10")
-                form.TextBox6.Clear()
-                form.Calculate.PerformClick()
+                Assert.Empty(Messages(AddressOf form.Calculate.PerformClick))
                 Assert.True(form.TextBox6.Visible)
                 form.TextBox6.Text = c.Item3
                 Assert.Equal({"A modified price is used, which might reduce acuracy of estimation"}, Messages(AddressOf form.Calculate.PerformClick))
