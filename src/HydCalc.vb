@@ -222,12 +222,12 @@ Public Class HydCalc
 
                         If Technology = "Conventional Electrolysis using nuclear electricity" Then
                             price = (amount1 * (Convert.ToDouble(price_change) * 64.7 + 0.75))
-                            TextBox2.Text = "$ " & Convert.ToString(FormatNumber(price, 1))
+                            TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
                             CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
                             CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
-                            TextBox5.Text = Convert.ToString(FormatNumber(CO2_Prod * amount1, 1)) & " kg"
+                            TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             ' Return skips the database H_Price path, and the tomato colour stays
                             ' to mark that a modified price was used.
@@ -237,23 +237,23 @@ Public Class HydCalc
                             ' For example, an adjusted price of 3 gives 3 * 0.093 + 1.221 = 1.5
                             ' per kg, so 10 kg shows "$ 15.0".
                             price = (amount1 * (Convert.ToDouble(price_change) * 0.093 + 1.221))
-                            TextBox2.Text = "$ " & Convert.ToString(FormatNumber(price, 1))
+                            TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
                             CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
                             CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
-                            TextBox5.Text = Convert.ToString(FormatNumber(CO2_Prod * amount1, 1)) & " kg"
+                            TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             Return
 
                         ElseIf Technology = "Coal Gasification" Then
                             price = amount1 * (Convert.ToDouble(price_change) * 0.0108 + 1.286)
-                            TextBox2.Text = "$ " & Convert.ToString(FormatNumber(price, 1))
+                            TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
                             CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
                             CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
-                            TextBox5.Text = Convert.ToString(FormatNumber(CO2_Prod * amount1, 1)) & " kg"
+                            TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             Return
                         End If
@@ -267,8 +267,8 @@ Public Class HydCalc
                     CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
                     CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
 
-                    TextBox2.Text = "$ " & Convert.ToString(FormatNumber(price, 1))
-                    TextBox5.Text = Convert.ToString(FormatNumber(CO2_Prod * amount1, 1)) & " kg"
+                    TextBox2.Text = "$ " & FormatNumber(price, 1)
+                    TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                     URL = dt.Rows(0).Item("URL").ToString
                     LinkLabel1.Text = "Click here to get more info."
                 Catch ex As Exception
@@ -312,7 +312,7 @@ Public Class HydCalc
         TextBox2.BorderStyle = BorderStyle.FixedSingle
         ' The 0.001 turns kg of CO2 into tonnes to match the $/tonne label. For example, 10 kg CO2
         ' per kg, 100 kg and a tax of 50 add 50 * 10 * 100 * 0.001 = $50 to the price.
-        TextBox4.Text = "$ " & Convert.ToString(FormatNumber(CO2_Tax * CO2_Prod * amount1 * 0.001 + price, 1))
+        TextBox4.Text = "$ " & FormatNumber(CO2_Tax * CO2_Prod * amount1 * 0.001 + price, 1)
 
     End Sub
 
