@@ -221,12 +221,12 @@ Public Class HydCalc
                         MsgBox("A modified price is used, which might reduce acuracy of estimation")
 
                         If Technology = "Conventional Electrolysis using nuclear electricity" Then
-                            price = (amount1 * (Convert.ToDouble(price_change) * 64.7 + 0.75))
+                            price = (amount1 * (price_change * 64.7 + 0.75))
                             TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
-                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
-                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
+                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax"))
+                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod"))
                             TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             ' Return skips the database H_Price path, and the tomato colour stays
@@ -236,23 +236,23 @@ Public Class HydCalc
                         ElseIf Technology = "Steam Methane Reformation" Then
                             ' For example, an adjusted price of 3 gives 3 * 0.093 + 1.221 = 1.5
                             ' per kg, so 10 kg shows "$ 15.0".
-                            price = (amount1 * (Convert.ToDouble(price_change) * 0.093 + 1.221))
+                            price = (amount1 * (price_change * 0.093 + 1.221))
                             TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
-                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
-                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
+                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax"))
+                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod"))
                             TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             Return
 
                         ElseIf Technology = "Coal Gasification" Then
-                            price = amount1 * (Convert.ToDouble(price_change) * 0.0108 + 1.286)
+                            price = amount1 * (price_change * 0.0108 + 1.286)
                             TextBox2.Text = "$ " & FormatNumber(price, 1)
                             URL = dt.Rows(0).Item("URL").ToString
                             LinkLabel1.Text = "Click here to get more info."
-                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
-                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
+                            CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax"))
+                            CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod"))
                             TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
                             ComboBox6.BackColor = Color.Tomato
                             Return
@@ -263,9 +263,9 @@ Public Class HydCalc
                         ComboBox6.BackColor = Color.White
 
                     End If
-                    price = CDbl(dt.Rows(0).Item("H_Price").ToString) * amount1
-                    CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod").ToString)
-                    CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax").ToString)
+                    price = CDbl(dt.Rows(0).Item("H_Price")) * amount1
+                    CO2_Prod = CDbl(dt.Rows(0).Item("CO2_Prod"))
+                    CO2_Tax = CDbl(dt.Rows(0).Item("CO2_Tax"))
 
                     TextBox2.Text = "$ " & FormatNumber(price, 1)
                     TextBox5.Text = FormatNumber(CO2_Prod * amount1, 1) & " kg"
