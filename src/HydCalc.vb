@@ -192,8 +192,7 @@ Public Class HydCalc
 
                     Dim ds As New DataSet()
                     da.Fill(ds, "values")
-                    Dim dt As New DataTable()
-                    dt = ds.Tables(0)
+                    Dim dt As DataTable = ds.Tables(0)
 
                     ' This recomputes amount1 with the unit chosen above, in kg.
                     amount1 = CDbl(TextBox1.Text) * unit
