@@ -165,8 +165,8 @@ Public Class HydCalc
                     ElseIf ComboBox3.SelectedIndex = 1 Then
                         unit = 1000
                     ElseIf ComboBox3.SelectedIndex = 2 Then
-                        ' 1/142, so 142 MJ counts as 1 kg and every later figure stays per kg.
-                        unit = 0.007042253521126761
+                        ' 142 MJ count as 1 kg, so every later figure stays per kg.
+                        unit = 1 / 142
                     End If
 
                     cn.Open()
