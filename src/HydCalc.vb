@@ -277,7 +277,6 @@ Public Class HydCalc
                 End Try
             Catch ex As Exception
             End Try
-            TextBox4.Clear()
         Catch ex As Exception
             MsgBox("Please enter a number")
         End Try
